@@ -297,7 +297,6 @@ Partial Public Class DialogTeenAstro
         ' open port
         Try
             MSComm.Open()
-            MSComm.ReceivedBytesThreshold = 1
             MSComm.ReadTimeout = 500
             MSComm.WriteTimeout = 500
         Catch ex As Exception
@@ -306,48 +305,54 @@ Partial Public Class DialogTeenAstro
         End Try
 
         'read Firmware
+        If MSComm.IsOpen Then Call ReadFirmware()
+
+        Call UpdateButtons()
+    End Sub
+
+    ''' <summary>
+    ''' Reads firmware name, version and date into LabelFirmware, then the status; over COM or IP.
+    ''' </summary>
+    Private Sub ReadFirmware()
+        Dim sBuf As String = ""
         Dim nLoop As Short
         ' The firmware is probed with :GVP# up to five times (nLoop 0 to 4), waiting 100 ms before
         ' each read. Version and date are queried only if a reply came.
-        If MSComm.IsOpen Then
-            LabelFirmware.Text = "search.."
-            Call Wait(500, True)
-            Do
-                System.Windows.Forms.Application.DoEvents()
-                Call FuncWriteData(":GVP#")
-                System.Windows.Forms.Application.DoEvents()
-                Call Wait(100, True)
-                Call FuncReadData(sBuf)
-                If sBuf <> "" Then
-                    LabelFirmware.Text = sBuf.Replace("#", "")
-                End If
-                nLoop = CShort(nLoop + 1)
-            Loop Until sBuf <> "" Or nLoop > 4
+        LabelFirmware.Text = "search.."
+        Call Wait(500, True)
+        Do
+            System.Windows.Forms.Application.DoEvents()
+            Call FuncWriteData(":GVP#")
+            System.Windows.Forms.Application.DoEvents()
+            Call Wait(100, True)
+            Call FuncReadData(sBuf)
             If sBuf <> "" Then
-                Call FuncWriteData(":GVN#")
-                System.Windows.Forms.Application.DoEvents()
-                Call Wait(100, True)
-                Call FuncReadData(sBuf)
-                If sBuf <> "" Then
-                    LabelFirmware.Text = LabelFirmware.Text + ", V" + sBuf.Replace("#", "")
-                    ' _StrVersion feeds GetTeenAstroVersionDouble, which decides whether the motor
-                    ' enable choice is offered.
-                    _StrVersion = sBuf.Replace("#", "")
-                End If
-                Call FuncWriteData(":GVD#")
-                System.Windows.Forms.Application.DoEvents()
-                Call Wait(100, True)
-                Call FuncReadData(sBuf)
-                ' The firmware date decides _Version and so which fields are enabled.
-                If sBuf <> "" Then Call AddDate2Label(sBuf)
-                Call GetStatus()
-                _nMountTypeActual = _nMountType
-            Else
-                LabelFirmware.Text = "found no TeenAstro"
+                LabelFirmware.Text = sBuf.Replace("#", "")
             End If
+            nLoop = CShort(nLoop + 1)
+        Loop Until sBuf <> "" Or nLoop > 4
+        If sBuf <> "" Then
+            Call FuncWriteData(":GVN#")
+            System.Windows.Forms.Application.DoEvents()
+            Call Wait(100, True)
+            Call FuncReadData(sBuf)
+            If sBuf <> "" Then
+                LabelFirmware.Text = LabelFirmware.Text + ", V" + sBuf.Replace("#", "")
+                ' _StrVersion feeds GetTeenAstroVersionDouble, which decides whether the motor
+                ' enable choice is offered.
+                _StrVersion = sBuf.Replace("#", "")
+            End If
+            Call FuncWriteData(":GVD#")
+            System.Windows.Forms.Application.DoEvents()
+            Call Wait(100, True)
+            Call FuncReadData(sBuf)
+            ' The firmware date decides _Version and so which fields are enabled.
+            If sBuf <> "" Then Call AddDate2Label(sBuf)
+            Call GetStatus()
+            _nMountTypeActual = _nMountType
+        Else
+            LabelFirmware.Text = "found no TeenAstro"
         End If
-
-        Call UpdateButtons()
     End Sub
 
     Public Function GetTeenAstroVersionDouble() As Double

@@ -35,7 +35,9 @@ Partial Public Class DialogTeenAstro
         Dim buf0 As String
         ' An open serial port takes priority over the network link.
         If MSComm.IsOpen Then
-            buf0 = MSComm.ReadExisting()
+            ' Mono's ReadExisting times out instead of returning "" when nothing is there.
+            buf0 = ""
+            If MSComm.BytesToRead > 0 Then buf0 = MSComm.ReadExisting()
             Return buf0
         Else
             If _bIPConnected Then
@@ -255,7 +257,7 @@ Partial Public Class DialogTeenAstro
             ClearAllData(_nHome)
             ' Pending serial bytes are discarded so they are not taken as the reply to the status
             ' query.
-            If MSComm.IsOpen Then Buff = MSComm.ReadExisting
+            If MSComm.IsOpen Then Buff = FuncReadAllData()
             Wait(100, True)
             '   Get more Status
             ProgressUpdate(nProz, nPropzStep)
@@ -283,7 +285,7 @@ Partial Public Class DialogTeenAstro
                 ' Keeps the index at 4 or below for ComboBoxSpeedDefault.
                 If _nSpeedDefault > 4 Then _nSpeedDefault = 4
                 ComboBoxSpeedDefault.SelectedIndex = _nSpeedDefault
-                AskValue("", ":GXAp#", Buff)
+                Buff = FuncWriteData(":GXAp#", True)
                 If Buff <> "" Then
                     ' Any reply other than "a#" or "t#" keeps the previous _nPolarAlignment.
                     If Buff = "a#" Then _nPolarAlignment = 0
