@@ -3,28 +3,18 @@
 ''' </summary>
 Public Class DeviceTests
 
-    Private Shared Sub ConnectIP(oApp As App, oMount As MountStandIn)
-        oApp.Ui(Sub()
-                    oApp.Form.TextBoxIP.Text = oMount.Address
-                    oApp.Form.ButtonConnectIP.PerformClick()
-                End Sub)
-    End Sub
-
     <Fact>
     Public Sub ConnectIPAndCOMShowTheFirmwareAndCloseEndsThem()
         Using oMount As New MountStandIn(), oApp As New App()
             Dim oForm = oApp.Form
-            ConnectIP(oApp, oMount)
+            oApp.Connect(oMount)
             Assert.Equal("TeenAstro, V1.5.3, date Mar-05-2021", oApp.Ui(Function() oForm.LabelFirmware.Text))
             Assert.True(oApp.Ui(Function() oForm.ButtonCOMGetData.Enabled And Not oForm.ButtonConnectCom.Enabled))
             oApp.Ui(Sub() oForm.ButtonClose.PerformClick())
             Assert.Equal("", oApp.Ui(Function() oForm.LabelFirmware.Text))
             Assert.True(oApp.Ui(Function() oForm.ButtonConnectIP.Enabled And Not oForm.ButtonCOMGetData.Enabled))
 
-            oApp.Ui(Sub()
-                        oForm.ComboBoxPort.Text = oMount.PtyPath
-                        oForm.ButtonConnectCom.PerformClick()
-                    End Sub)
+            oApp.Connect(oMount, True)
             Assert.Equal("TeenAstro, V1.5.3, date Mar-05-2021", oApp.Ui(Function() oForm.LabelFirmware.Text))
             Assert.True(oApp.Ui(Function() oForm.MSComm.IsOpen))
             oApp.Ui(Sub() oForm.ButtonClose.PerformClick())
@@ -42,7 +32,7 @@ Public Class DeviceTests
     Public Sub GetDataFillsEveryTab()
         Using oMount As New MountStandIn(), oApp As New App()
             Dim f = oApp.Form
-            ConnectIP(oApp, oMount)
+            oApp.Connect(oMount)
             oApp.Ui(Sub() f.ButtonCOMGetData.PerformClick())
             Dim oShown = oApp.Ui(Function() New Object() {
                 f.TextBoxMaxSlewing.Text, f.TextBoxGuidingSpeed.Text, f.TextBoxSpeedMin.Text, f.TextBoxSpeedMedium.Text,

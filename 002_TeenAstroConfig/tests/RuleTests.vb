@@ -10,9 +10,8 @@ Public Class RuleTests
                                                            nMountType As Integer, bNotAtHome As Boolean, nEncoders As Integer)
         Using oMount As New MountStandIn(sOptions), oApp As New App()
             Dim f = oApp.Form
+            oApp.Connect(oMount)
             oApp.Ui(Sub()
-                        f.TextBoxIP.Text = oMount.Address
-                        f.ButtonConnectIP.PerformClick()
                         f.ButtonCOMGetData.PerformClick()
                         f.TabControl_Pages.SelectedTab = f.TabSite
                     End Sub)

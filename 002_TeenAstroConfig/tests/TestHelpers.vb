@@ -51,6 +51,17 @@ Friend NotInheritable Class App
     End Sub
 
     ''' <summary>
+    ''' Types the stand-in's address and port into their boxes and presses Connect IP or Connect COM.
+    ''' </summary>
+    Public Sub Connect(oMount As MountStandIn, Optional bViaCOM As Boolean = False)
+        Ui(Sub()
+               Form.TextBoxIP.Text = oMount.Address
+               Form.ComboBoxPort.Text = oMount.PtyPath
+               If bViaCOM Then Form.ButtonConnectCom.PerformClick() Else Form.ButtonConnectIP.PerformClick()
+           End Sub)
+    End Sub
+
+    ''' <summary>
     ''' Closes the window as the user does, and waits for the program to end.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -10,10 +10,8 @@ Public Class WriteTests
         Using oMount As New MountStandIn(sOptions), oApp As New App()
             Dim f = oApp.Form
             Dim oList = Settings(f, bVersion2)
+            oApp.Connect(oMount, bViaCOM)
             oApp.Ui(Sub()
-                        f.TextBoxIP.Text = oMount.Address
-                        f.ComboBoxPort.Text = oMount.PtyPath
-                        If bViaCOM Then f.ButtonConnectCom.PerformClick() Else f.ButtonConnectIP.PerformClick()
                         SetAll(oList)
                         f.ButtonCOMWriteData.PerformClick()
                         f.ClearAllData(1)
@@ -28,11 +26,8 @@ Public Class WriteTests
     Public Sub SyncTimeSetsTheMountClockToThisComputers()
         Using oMount As New MountStandIn(), oApp As New App()
             Assert.Equal("1", oMount.Ask(":SC01/02/03#"))
-            oApp.Ui(Sub()
-                        oApp.Form.TextBoxIP.Text = oMount.Address
-                        oApp.Form.ButtonConnectIP.PerformClick()
-                        oApp.Form.ButtonSyncTime.PerformClick()
-                    End Sub)
+            oApp.Connect(oMount)
+            oApp.Ui(Sub() oApp.Form.ButtonSyncTime.PerformClick())
             Assert.Equal(Now.ToString("MM\/dd\/yy") & "#", oMount.Ask(":GC#"))
             Dim dMount As Date = Date.ParseExact(oMount.Ask(":GL#"), "HH:mm:ss\#", Globalization.CultureInfo.InvariantCulture)
             Assert.InRange((Now - dMount).TotalSeconds, -2, 5)
