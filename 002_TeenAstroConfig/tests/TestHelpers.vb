@@ -7,26 +7,40 @@ Imports System.Threading
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' The program started as its Main starts it, on a thread of its own; Ui runs code on that thread.
+''' The program started as its Main starts it, on the one thread that all the tests' windows share
+''' (Mono's Windows Forms and drawing are not safe across several UI threads); Ui runs code on it.
 ''' The INI beside the program is made anew (empty unless given).
 ''' </summary>
 Friend NotInheritable Class App
     Implements IDisposable
 
     Public Shared ReadOnly IniFile As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "TeenAstroConfig.ini")
+    Private Shared ReadOnly _starts As New System.Collections.Concurrent.BlockingCollection(Of Action)
+    Private Shared ReadOnly _thread As Thread = StartThread()
     Public Form As Global.TeenAstroConfig.DialogTeenAstro
-    Private ReadOnly _thread As Thread
+    Private ReadOnly _ended As New ManualResetEventSlim()
+
+    Private Shared Function StartThread() As Thread
+        Dim oThread As New Thread(Sub()
+                                      For Each oStart As Action In _starts.GetConsumingEnumerable()
+                                          oStart()
+                                      Next
+                                  End Sub)
+        oThread.IsBackground = True
+        oThread.SetApartmentState(ApartmentState.STA)
+        oThread.Start()
+        Return oThread
+    End Function
 
     Public Sub New(Optional sIni As String = "", Optional sArg As String = Nothing)
         File.WriteAllText(IniFile, sIni)
         Dim args() As String = If(sArg Is Nothing, New String() {}, {sArg})
-        _thread = New Thread(Sub()
-                                 AddHandler Application.Idle, AddressOf OnIdle
-                                 Global.TeenAstroConfig.My.MyApplication.Main(args)
-                                 RemoveHandler Application.Idle, AddressOf OnIdle
-                             End Sub)
-        _thread.SetApartmentState(ApartmentState.STA)
-        _thread.Start()
+        _starts.Add(Sub()
+                        AddHandler Application.Idle, AddressOf OnIdle
+                        Global.TeenAstroConfig.My.MyApplication.Main(args)
+                        RemoveHandler Application.Idle, AddressOf OnIdle
+                        _ended.Set()
+                    End Sub)
         Dim oWatch As Stopwatch = Stopwatch.StartNew()
         Do
             Thread.Sleep(100)
@@ -39,7 +53,7 @@ Friend NotInheritable Class App
     ''' The window, once the program's own thread is idle.
     ''' </summary>
     Private Sub OnIdle(sender As Object, e As EventArgs)
-        If Form Is Nothing Then Form = Application.OpenForms.OfType(Of Global.TeenAstroConfig.DialogTeenAstro)().FirstOrDefault(Function(x) Not x.InvokeRequired)
+        If Form Is Nothing Then Form = Application.OpenForms.OfType(Of Global.TeenAstroConfig.DialogTeenAstro)().FirstOrDefault(Function(x) Not x.InvokeRequired And Not x.IsDisposed)
     End Sub
 
     Public Function Ui(Of T)(f As Func(Of T)) As T
@@ -65,8 +79,8 @@ Friend NotInheritable Class App
     ''' Closes the window as the user does, and waits for the program to end.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        If _thread.IsAlive Then Ui(Sub() Form.Close())
-        Assert.True(_thread.Join(30000))
+        If Not _ended.IsSet Then Ui(Sub() Form.Close())
+        Assert.True(_ended.Wait(30000))
     End Sub
 End Class
 
@@ -110,6 +124,7 @@ Friend NotInheritable Class MountStandIn
     Public Sub Dispose() Implements IDisposable.Dispose
         _process.Kill()
         _process.WaitForExit()
+        File.Delete(PtyPath)
     End Sub
 End Class
 
