@@ -24,8 +24,8 @@ namespace Click {
                 }
                 if (dExposureMSec < 0)      // noch nicht belegt?
                 {
-                    sNumber = sPara.Replace('.', ',');      // Umwandeln
-                    dExposureMSec = Convert.ToDouble(sNumber);
+                    sNumber = sPara.Replace(',', '.');      // Umwandeln
+                    dExposureMSec = Convert.ToDouble(sNumber, System.Globalization.CultureInfo.InvariantCulture);
                 }
                 else if (nPort == -1)       // noch nicht belegt?
                 {

@@ -7,8 +7,9 @@ using System.Threading;
 using Xunit;
 
 namespace Click.Tests {
-    // Runs the built Click.exe under mono as a German user, in a folder of its own where socat
-    // pseudo-terminals linked as COMn stand in for the ports, with stubs/modemlines.so preloaded.
+    // Runs the built Click.exe under mono as a German user (or under another LANG), in a folder of
+    // its own where socat pseudo-terminals linked as COMn stand in for the ports, with
+    // stubs/modemlines.so preloaded.
     public class ClickTests {
         static readonly string Root = FindRoot();
 
@@ -19,7 +20,9 @@ namespace Click.Tests {
             return dir;
         }
 
-        static (string Out, string Err, int Code) Run(string[] ports, params string[] args)
+        static (string Out, string Err, int Code) Run(string[] ports, params string[] args) => RunAs("de_DE.UTF-8", ports, args);
+
+        static (string Out, string Err, int Code) RunAs(string lang, string[] ports, params string[] args)
         {
             string dir = Path.Combine(Path.GetTempPath(), "click-" + Guid.NewGuid().ToString("N"));
             Directory.CreateDirectory(dir);
@@ -30,7 +33,7 @@ namespace Click.Tests {
                     for (int i = 0; i < 100 && !File.Exists(Path.Combine(dir, p)); ++i) Thread.Sleep(50);
                 var info = new ProcessStartInfo("mono", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Click.exe") + " " + string.Join(" ", args)) {
                     WorkingDirectory = dir, UseShellExecute = false, RedirectStandardOutput = true, RedirectStandardError = true };
-                info.EnvironmentVariables["LANG"] = "de_DE.UTF-8";
+                info.EnvironmentVariables["LANG"] = lang;
                 info.EnvironmentVariables["LD_PRELOAD"] = Path.Combine(Root, "stubs", "modemlines.so");
                 using (var click = Process.Start(info)) {
                     var err = click.StandardError.ReadToEndAsync();
@@ -73,6 +76,8 @@ namespace Click.Tests {
             r = Run(new[] { "COM3" }, "0", "3", "0");
             Assert.StartsWith("Aufnahme auf COM3 mit 500 msec ..", r.Out);
             AssertHighFor(r.Err, 500);
+
+            Assert.StartsWith("Aufnahme auf COM3 mit 600 msec ..", RunAs("C", new[] { "COM3" }, "0.6", "3", "0").Out);
         }
 
         [Fact]
