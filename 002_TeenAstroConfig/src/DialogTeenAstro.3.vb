@@ -496,7 +496,7 @@ Partial Public Class DialogTeenAstro
             ' and D2 52, stored as 33 and 52 with nNS = 1.
             D2 = Val(Mid(buff, InStr(buff, "*") + 1))
             _Sites(Idx).nNS = 0
-            If D1 < 0 Then
+            If SLeft(buff, 1) = "-" Then
                 _Sites(Idx).nNS = 1
                 D1 = -D1
             End If
@@ -510,7 +510,7 @@ Partial Public Class DialogTeenAstro
             D1 = Val(buff)
             D2 = Val(Mid(buff, InStr(buff, "*") + 1))
             _Sites(Idx).nWE = 0
-            If D1 < 0 Then
+            If SLeft(buff, 1) = "-" Then
                 _Sites(Idx).nWE = 1
                 D1 = -D1
             End If

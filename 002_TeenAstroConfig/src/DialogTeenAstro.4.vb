@@ -150,7 +150,6 @@ Partial Public Class DialogTeenAstro
 
                 If Eingabe(0) = "DERotation" Then
                     _nDERotation = Val(Eingabe(1))
-                    If (_nDERotation > 8) Then _nDERotation = 8
                     ComboBoxDERotation.SelectedIndex = _nDERotation
                 End If
                 If Eingabe(0) = "DEGear" Then
@@ -161,8 +160,9 @@ Partial Public Class DialogTeenAstro
                 End If
                 If Eingabe(0) = "DEMicroSteps" Then
                     _nDEMicroSteps = Val(Eingabe(1))
-                    ' DE is not capped the way RA is. A value below _nMinMicro gives a negative
-                    ' index, and SelectedIndex rejects that.
+                    ' Capped as RA is. A value below _nMinMicro gives a negative index, and
+                    ' SelectedIndex rejects that.
+                    If (_nDEMicroSteps > 8) Then _nDEMicroSteps = 8
                     ComboBoxDEMicroSteps.SelectedIndex = (_nDEMicroSteps - _nMinMicro)
                 End If
                 If Eingabe(0) = "MountType" Then

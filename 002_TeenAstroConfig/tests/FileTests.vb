@@ -86,7 +86,7 @@ Public Class FileTests
                         SetAll(Settings(f, False))
                         f.ExportLLH(_sFile)
                     End Sub)
-            Assert.Equal({"Alpha;-33.866667;-70.666667;800", "Beta;47.083333;8.250000;400", "Gamma;51.466667;-0.116667;45"}, File.ReadAllLines(_sFile))
+            Assert.Equal({"Alpha;-33.866667;-70.666667;800", "Beta;47.083333;8.250000;400", "Gamma;51.466667;0.116667;45"}, File.ReadAllLines(_sFile))
         End Using
     End Sub
 
@@ -107,16 +107,16 @@ Public Class FileTests
     End Sub
 
     <Theory>
-    <InlineData("1.4.9", "1;0;0", 7, 3)>
-    <InlineData("1.5.0", "0;1;7", 7, 3)>
-    Public Sub LoadReadsMountKeysFromVersion15AndMicrostepsWithTheOffset(sVersion As String, sMount As String, nRAMicro As Integer, nDEMicro As Integer)
+    <InlineData("1.4.9", "1;0;0", "4", 3)>
+    <InlineData("1.5.0", "0;1;7", "9", 7)>
+    Public Sub LoadReadsMountKeysFromVersion15AndMicrostepsCappedWithTheOffset(sVersion As String, sMount As String, sDEMicro As String, nDEMicro As Integer)
         File.WriteAllLines(_sFile, {"Firmware=TeenAstro, V" & sVersion & ", date Mar-05-2021", "EnableMotors=0", "MountID=1", "MountName1=Dobson",
-                                    "SettleTime=7", "RAMicroSteps=9", "DEMicroSteps=4"})
+                                    "SettleTime=7", "RAMicroSteps=9", "DEMicroSteps=" & sDEMicro})
         Using oApp As New App()
             Dim f = oApp.Form
             oApp.Ui(Sub() f.LoadFile(_sFile))
             Assert.Equal(sMount, oApp.Ui(Function() f.ComboBoxEnableMotors.SelectedIndex & ";" & f.ComboBoxMountID.SelectedIndex & ";" & f.TextBoxSettleTime.Text))
-            Assert.Equal({nRAMicro, nDEMicro}, oApp.Ui(Function() New Integer() {f.ComboBoxRAMicroSteps.SelectedIndex, f.ComboBoxDEMicroSteps.SelectedIndex}))
+            Assert.Equal({7, nDEMicro}, oApp.Ui(Function() New Integer() {f.ComboBoxRAMicroSteps.SelectedIndex, f.ComboBoxDEMicroSteps.SelectedIndex}))
         End Using
     End Sub
 

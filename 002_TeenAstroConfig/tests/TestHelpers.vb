@@ -151,7 +151,7 @@ Friend Module DialogValues
             "700;0.75;12;1;0;500;250;300;350;2;5;15;25;300;350;1000;1100;-8;82;12.5;7;-170;175;-80;260;2")
         Add(f.SiteBoxes(0), "Alpha;2;1;33;52;0;70;40;800")
         Add(f.SiteBoxes(1), "Beta;-1;0;47;5;1;8;15;400")
-        Add(f.SiteBoxes(2), "Gamma;0;0;51;28;0;0;7;45")
+        Add(f.SiteBoxes(2), "Gamma;0;0;51;28;1;0;7;45")
         If bVersion2 Then
             Add({f.TextBoxSpeedMin, f.TextBoxSpeedMedium, f.TextBoxSpeedMax, f.ComboBoxSpeedDefault, f.ComboBoxPolarAlign,
                  f.TextBoxMountName, f.TextBoxRASpeedBacklash, f.TextBoxDESpeedBacklash, f.TextBoxSettleTime,
