@@ -446,9 +446,9 @@ Partial Public Class DialogTeenAstro
             MSComm.Close()
         Else
             If Not ClientTcp Is Nothing Then
-                ClientTcp.GetStream.Close()
+                If ClientTcp.Connected Then ClientTcp.GetStream.Close()
                 ClientTcp.Close()
-                ClientTcp.Client.Dispose()
+                If Not ClientTcp.Client Is Nothing Then ClientTcp.Client.Dispose()
                 ClientTcp = Nothing
                 _bIPConnected = False
             End If

@@ -13,11 +13,11 @@ Partial Public Class DialogTeenAstro
         If Not ClientTcp.Connected Then
             ConnectIPNew()
         End If
-        Dim stream As NetworkStream = ClientTcp.GetStream()
         ' VB array bounds are inclusive, so this buffer has ReceiveBufferSize + 1 bytes.
         Dim buf1() As Byte = New Byte(ClientTcp.ReceiveBufferSize) {}
         Dim len As Short
         Try
+            Dim stream As NetworkStream = ClientTcp.GetStream()
             ' A single Read returns whatever has arrived so far, which may be only part of a
             ' reply. It returns 0 when the remote side has closed.
             len = stream.Read(buf1, 0, ClientTcp.ReceiveBufferSize)

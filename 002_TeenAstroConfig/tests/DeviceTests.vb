@@ -20,11 +20,23 @@ Public Class DeviceTests
             oApp.Ui(Sub() oForm.ButtonClose.PerformClick())
             Assert.False(oApp.Ui(Function() oForm.MSComm.IsOpen))
 
+            Using oGone As New MountStandIn()
+                oApp.Connect(oGone)
+            End Using
+            oApp.Ui(Sub()
+                        oForm.ButtonCOMGetData.PerformClick()
+                        oForm.ButtonClose.PerformClick()
+                    End Sub)
+            Assert.True(oApp.Ui(Function() oForm.ButtonConnectIP.Enabled And Not oForm.ButtonClose.Enabled))
+
             oApp.Ui(Sub()
                         oForm.TextBoxIP.Text = "127.0.0.1:1"
                         oForm.ButtonConnectIP.PerformClick()
                     End Sub)
             Assert.Equal("no connection to 127.0.0.1:1", oApp.Ui(Function() oForm.LabelFirmware.Text))
+            Dim sRead As String = "x"
+            Assert.Equal(-1S, oApp.Ui(Function() oForm.FuncReadIp(sRead)))
+            Assert.Equal("", sRead)
         End Using
     End Sub
 
