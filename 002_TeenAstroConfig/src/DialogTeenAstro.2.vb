@@ -182,6 +182,10 @@ Partial Public Class DialogTeenAstro
         _bQuit = True
 
         If MSComm.IsOpen = True Then MSComm.Close()
+        If Not ClientTcp Is Nothing Then
+            ClientTcp.Close()
+            _bIPConnected = False
+        End If
         UpdateButtons()
         'store comport & scope name
         _sURL = TextBoxIP.Text
@@ -301,6 +305,7 @@ Partial Public Class DialogTeenAstro
             MSComm.WriteTimeout = 500
         Catch ex As Exception
             MsgBox("COM-Port is used by other application, select new port!", MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation)
+            UpdateButtons()
             Exit Sub
         End Try
 

@@ -16,6 +16,7 @@ Partial Public Class DialogTeenAstro
         Dim FileReader As System.IO.StreamReader
 
         FileReader = New System.IO.StreamReader(FileName)
+        Try
 
         Dim StringAusgabe As String
         Dim Eingabe() As String
@@ -38,9 +39,9 @@ Partial Public Class DialogTeenAstro
         ' Nothing, Split treats it as "", and no key matches.
         Do
             StringAusgabe = FileReader.ReadLine
-            ' Only the part before the second "=" is kept as the value. A line with no "=" gives a
-            ' one-element array, which is safe until a matching key reads Eingabe(1).
-            Eingabe = Split(StringAusgabe, "=")
+            ' All after the first "=" is the value. A line with no "=" gives a one-element array,
+            ' which is safe until a matching key reads Eingabe(1).
+            Eingabe = Split(StringAusgabe, "=", 2)
 
             If bWhatToDo = 0 Then 'load main
                 If (Eingabe(0) = "Firmware") AndAlso (Eingabe(1) <> "") Then
@@ -308,7 +309,9 @@ Partial Public Class DialogTeenAstro
 
         Loop Until FileReader.EndOfStream
 
-        FileReader.Close()
+        Finally
+            FileReader.Close()
+        End Try
         If bWhatToDo = 0 Then 'load main
             ' Mount type is 1-based in the file, so 1 selects index 0. A value of 0 leaves the
             ' combo as it was.
