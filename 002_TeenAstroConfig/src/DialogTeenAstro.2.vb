@@ -182,10 +182,8 @@ Partial Public Class DialogTeenAstro
         _bQuit = True
 
         If MSComm.IsOpen = True Then MSComm.Close()
-        If Not ClientTcp Is Nothing Then
-            ClientTcp.Close()
-            _bIPConnected = False
-        End If
+        ' The network link is torn down as Close does it.
+        Call ButtonClose_Click(Me, New System.EventArgs)
         UpdateButtons()
         'store comport & scope name
         _sURL = TextBoxIP.Text
