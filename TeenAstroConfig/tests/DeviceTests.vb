@@ -1,5 +1,5 @@
 ''' <summary>
-''' The device jobs, against the stand-in mount controller, through the window's buttons.
+''' Connecting, reading and writing the mount, against the stand-in mount controller, through the window's buttons.
 ''' </summary>
 Public Class DeviceTests
 

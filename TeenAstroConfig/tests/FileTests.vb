@@ -1,7 +1,7 @@
 Imports System.Reflection
 
 ''' <summary>
-''' The settings-file and dialog jobs, through what their handlers call (the file dialogs aside).
+''' Loading, saving, importing, exporting and copying settings, through what their handlers call (the file dialogs aside).
 ''' </summary>
 Public Class FileTests
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' The rules the device jobs rest on: the firmware date's two forms, the version number, the status letters.
+''' The rules that reading the mount rests on: the firmware date's two forms, the version number, the status letters.
 ''' </summary>
 Public Class RuleTests
 
