@@ -88,7 +88,7 @@ namespace Click {
                 }
                 else
                 {
-                    Console.Write("Aufnahme auf COM" + nPort.ToString() + " mit " + (dExposureMSec).ToString() + " msec ..");
+                    Console.Write("Aufnahme auf COM" + nPort.ToString() + " mit " + dExposureMSec.ToString() + " msec ..");
                 }
                 SerialPort m_serialPort = new SerialPort();
                 m_serialPort.PortName = "COM" + nPort.ToString();

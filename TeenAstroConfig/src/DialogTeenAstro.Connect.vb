@@ -24,13 +24,13 @@ Partial Public Class DialogTeenAstro
     Dim _nhasStarAlignment As Short = 0
     Dim _nSiteActive As Short = 0
     Dim _Sites(4) As LOCSITE
-    Dim _bQuit As Object = False
-    Dim _bDoComPort As Object = False
+    Dim _bQuit As Boolean = False
+    Dim _bDoComPort As Boolean = False
     Dim _nEncRAPulse As Short = 1500
     Dim _nEncDEPulse As Short = 1500
     Dim _nEncSyncMode As Short = 0
     Dim _nMinMicro As Short = 1
-    Dim _Debug As Object = 0
+    Dim _Debug As Short = 0
     Private WithEvents ClientTcp As TcpClient = Nothing
     Dim _bIPConnected As Boolean = False
     Dim _sURL As String = ""
@@ -39,7 +39,7 @@ Partial Public Class DialogTeenAstro
     ''' </summary>
     Dim _nTimeOut As Integer = 500
     Dim _WaitWriteReadms As Integer = 120
-    Public _DebugFile As Object = "Debug.txt"
+    Public _DebugFile As String = "Debug.txt"
 
     Public Sub New()
         InitializeComponent()
@@ -68,33 +68,33 @@ Partial Public Class DialogTeenAstro
         'setup dialog
         _nMountType = 0
         _nMountTypeActual = 0
-        ComboBoxMountType.Items.Add(("German Equatorial"))
-        ComboBoxMountType.Items.Add(("Equatorial Fork"))
-        ComboBoxMountType.Items.Add(("Altazimutal "))
-        ComboBoxMountType.Items.Add(("Altazimutal Fork"))
+        ComboBoxMountType.Items.Add("German Equatorial")
+        ComboBoxMountType.Items.Add("Equatorial Fork")
+        ComboBoxMountType.Items.Add("Altazimutal ")
+        ComboBoxMountType.Items.Add("Altazimutal Fork")
         _nRARotation = 0
         _nDERotation = 0
-        _nSpeedDefault = CShort(4)
+        _nSpeedDefault = 4
         _nRAMicroSteps = _nMinMicro
         _nDEMicroSteps = _nMinMicro
-        ComboBoxRARotation.Items.Add(("Direct"))
-        ComboBoxRARotation.Items.Add(("Reversed"))
-        ComboBoxDERotation.Items.Add(("Direct"))
-        ComboBoxDERotation.Items.Add(("Reversed"))
+        ComboBoxRARotation.Items.Add("Direct")
+        ComboBoxRARotation.Items.Add("Reversed")
+        ComboBoxDERotation.Items.Add("Direct")
+        ComboBoxDERotation.Items.Add("Reversed")
         ' The list holds 2^1 to 2^8 (2 to 256) when _nMinMicro is 1. Item i stands for 2^(i +
         ' _nMinMicro) microsteps.
         For nHelp = _nMinMicro To 8
-            ComboBoxRAMicroSteps.Items.Add(Math.Pow(2, CShort(nHelp)).ToString)
-            ComboBoxDEMicroSteps.Items.Add(Math.Pow(2, CShort(nHelp)).ToString)
+            ComboBoxRAMicroSteps.Items.Add(Math.Pow(2, nHelp).ToString)
+            ComboBoxDEMicroSteps.Items.Add(Math.Pow(2, nHelp).ToString)
         Next nHelp
         ProgressBarLoad.Visible = False
         LabelWhat2Do.Visible = False
         ComboBoxEnableMotors.SelectedIndex = _nEnableMotors
         ComboBoxEnableEncoders.SelectedIndex = _nEnableEncoders
-        _nMountID = CShort(0)
+        _nMountID = 0
         _sMountName(0) = "Mount 0"
         _sMountName(1) = "Mount 1"
-        _nSettleTime = CShort(0)
+        _nSettleTime = 0
         ComboBoxMountID.Items.Add(_sMountName(0))
         ComboBoxMountID.Items.Add(_sMountName(1))
         ComboBoxMountID.SelectedIndex = _nMountID
@@ -104,21 +104,21 @@ Partial Public Class DialogTeenAstro
         _nEncDERotation = 0
         TextBoxEncoderRAPulse.Text = _nEncRAPulse.ToString
         TextBoxEncoderDEPulse.Text = _nEncDEPulse.ToString
-        ComboBoxEncoderRARotation.Items.Add(("Direct"))
-        ComboBoxEncoderRARotation.Items.Add(("Reversed"))
+        ComboBoxEncoderRARotation.Items.Add("Direct")
+        ComboBoxEncoderRARotation.Items.Add("Reversed")
         ComboBoxEncoderRARotation.SelectedIndex = _nEncRARotation
-        ComboBoxEncoderDERotation.Items.Add(("Direct"))
-        ComboBoxEncoderDERotation.Items.Add(("Reversed"))
+        ComboBoxEncoderDERotation.Items.Add("Direct")
+        ComboBoxEncoderDERotation.Items.Add("Reversed")
         ComboBoxEncoderDERotation.SelectedIndex = _nEncDERotation
         ' Index 0 means Off and index 7 means Always. The entries in between are shown as given.
-        ComboBoxEncoderSyncMode.Items.Add(("Off"))
-        ComboBoxEncoderSyncMode.Items.Add(("60"))
-        ComboBoxEncoderSyncMode.Items.Add(("30"))
-        ComboBoxEncoderSyncMode.Items.Add(("15"))
-        ComboBoxEncoderSyncMode.Items.Add(("8"))
-        ComboBoxEncoderSyncMode.Items.Add(("4"))
-        ComboBoxEncoderSyncMode.Items.Add(("2"))
-        ComboBoxEncoderSyncMode.Items.Add(("Always"))
+        ComboBoxEncoderSyncMode.Items.Add("Off")
+        ComboBoxEncoderSyncMode.Items.Add("60")
+        ComboBoxEncoderSyncMode.Items.Add("30")
+        ComboBoxEncoderSyncMode.Items.Add("15")
+        ComboBoxEncoderSyncMode.Items.Add("8")
+        ComboBoxEncoderSyncMode.Items.Add("4")
+        ComboBoxEncoderSyncMode.Items.Add("2")
+        ComboBoxEncoderSyncMode.Items.Add("Always")
         ComboBoxEncoderSyncMode.SelectedIndex = _nEncSyncMode
 
         'init tooltips
@@ -142,7 +142,6 @@ Partial Public Class DialogTeenAstro
 
         'Set export LLH button visible for me
         ButtonExportLLH.Visible = False
-        sCallHome = New String(vbNullChar, 256)
         sCallHome = Environment.UserName.ToLower
         If (InStr(sCallHome, "jdoe") Or InStr(sCallHome, "msample") Or InStr(sCallHome, "ent-install")) Then
             ButtonExportLLH.Visible = True
@@ -220,7 +219,7 @@ Partial Public Class DialogTeenAstro
         Dim nIndx As Short
         Dim ExcepTxt As Exception
 
-        nIndx = CShort(0)
+        nIndx = 0
         Cursor = Cursors.WaitCursor
         ComboBoxPort.Items.Clear()
         _bDoComPort = True
@@ -232,14 +231,14 @@ Partial Public Class DialogTeenAstro
             MSComm.PortName = Port
             Try
                 MSComm.Open()
-                ComboBoxPort.Items.Add((Port))
+                ComboBoxPort.Items.Add(Port)
                 MSComm.DiscardInBuffer()
                 MSComm.Dispose()
                 MSComm.Close()
             Catch ExcepTxt
-                ComboBoxPort.Items.Add(("(x) " & Port))
+                ComboBoxPort.Items.Add("(x) " & Port)
             End Try
-            nIndx = CShort(nIndx + 1)
+            nIndx = nIndx + 1
             ' DoEvents keeps the form responsive between ports and lets other handlers clear
             ' _bDoComPort to stop the scan.
             Windows.Forms.Application.DoEvents()
@@ -263,7 +262,6 @@ Partial Public Class DialogTeenAstro
     End Sub
 
     Private Sub ButtonConnect_Click(sender As Object, e As EventArgs) Handles ButtonConnectCom.Click
-        Dim sBuf As String = ""
         If MSComm.IsOpen = True Then
             UpdateButtons()
             Exit Sub
@@ -332,7 +330,7 @@ Partial Public Class DialogTeenAstro
             If sBuf <> "" Then
                 LabelFirmware.Text = sBuf.Replace("#", "")
             End If
-            nLoop = CShort(nLoop + 1)
+            nLoop = nLoop + 1
         Loop Until sBuf <> "" Or nLoop > 4
         If sBuf <> "" Then
             Call FuncWriteData(":GVN#")
@@ -367,12 +365,12 @@ Partial Public Class DialogTeenAstro
         ' With two or more dots the last one is removed so Val can read a number: "1.5.3" becomes
         ' "1.53", giving 1.53. With one dot or none the string is left as it is. Val gives 0 for
         ' an empty or non-numeric version.
-        If (nV2 > nV1) Then sHelp = SLeft(sHelp, CShort(nV2 - 1)) + Mid(sHelp, CShort(nV2 + 1))
+        If (nV2 > nV1) Then sHelp = SLeft(sHelp, nV2 - 1) + Mid(sHelp, nV2 + 1)
         Try
             GetTeenAstroVersionDouble = Val(sHelp)
-            sHelp = SLeft(sHelp, CShort(nV1 + 1))
+            sHelp = SLeft(sHelp, nV1 + 1)
         Catch exn As Exception
-            sHelp = SLeft(sHelp + "000", CShort(nV1 + 1))
+            sHelp = SLeft(sHelp + "000", nV1 + 1)
             GetTeenAstroVersionDouble = Val(sHelp)
         End Try
     End Function
@@ -512,7 +510,7 @@ Partial Public Class DialogTeenAstro
     Public Function FuncWriteData(sOut As String, Optional Answer As Boolean = False) As String
         Dim nWriteOK As Short
         Dim sBuf As String = ""
-        Dim nTryCounter As Short = CShort(3)
+        Dim nTryCounter As Short = 3
         ' _bQuit is set by Close and FormClosed. It is checked before and after each write so a
         ' close during an exchange returns "" at once.
         If _bQuit Then
@@ -554,7 +552,7 @@ Partial Public Class DialogTeenAstro
                 Exit Function
             End If
 l_Retry:
-            nTryCounter = CShort(nTryCounter - 1)
+            nTryCounter = nTryCounter - 1
             Call Wait(10, True)
             If _bQuit Then
                 FuncWriteData = ""
@@ -574,7 +572,7 @@ l_Retry:
         ' Each line reopens the file in append mode and closes it again, so earlier lines are kept
         ' if the program stops.
         If _Debug Then
-            asw = New StreamWriter(CStr(_DebugFile), True)
+            asw = New StreamWriter(_DebugFile, True)
             asw.WriteLine(Format(Now, "HH:mm:ss.fff") + ": " + sTxt)
             asw.Close()
         End If
@@ -590,10 +588,10 @@ l_Retry:
                 FuncWriteIP = CShort(ClientTcp.Client.Send(String2Byte(sOut)))
             Catch ex As Exception
                 Call DebugWrite("FuncWriteIP: Exception " + ex.Message)
-                FuncWriteIP = CShort(-1)
+                FuncWriteIP = -1
             End Try
         Else
-            FuncWriteIP = CShort(0)
+            FuncWriteIP = 0
         End If
     End Function
 

@@ -9,7 +9,6 @@ Partial Public Class DialogTeenAstro
     Inherits System.Windows.Forms.Form
 
     Public Function FuncReadIp(ByRef sIn As String) As Int16
-        Static buff As [Byte]() = New [Byte](1000) {}
         If Not ClientTcp.Connected Then
             ConnectIPNew()
         End If
@@ -47,8 +46,7 @@ Partial Public Class DialogTeenAstro
                 If Not ClientTcp.Connected Then
                     _bIPConnected = ConnectIPNew()
                 End If
-                Dim len As Short
-                len = FuncReadIp(lastbuff)
+                FuncReadIp(lastbuff)
                 Return lastbuff
             Else
                 Return ""
@@ -64,8 +62,7 @@ Partial Public Class DialogTeenAstro
             If Not ClientTcp.Connected Then
                 _bIPConnected = ConnectIPNew()
             End If
-            Dim len As Short
-            len = FuncReadIp(sIn)
+            FuncReadIp(sIn)
         End If
     End Sub
 
@@ -238,7 +235,7 @@ Partial Public Class DialogTeenAstro
     Public Sub GetAllData()
         Dim Buff As String = ""
         Dim nProz As Short
-        Dim nPropzStep = 6
+        Dim nProzStep = 6
         nProz = 0
 
         If MSComm.IsOpen Or _bIPConnected Then
@@ -253,14 +250,14 @@ Partial Public Class DialogTeenAstro
             LabelWhat2Do.Text = "Loading"
             LabelWhat2Do.Visible = True
             '----------------- Get Data ------------------------
-            nProz += nPropzStep
+            nProz += nProzStep
             ClearAllData(_nHome)
             ' Pending serial bytes are discarded so they are not taken as the reply to the status
             ' query.
             If MSComm.IsOpen Then Buff = FuncReadAllData()
             Wait(100, True)
             '   Get more Status
-            ProgressUpdate(nProz, nPropzStep)
+            ProgressUpdate(nProz, nProzStep)
             ' _bQuit is checked after each progress step, and the DoEvents in ProgressUpdate lets
             ' the form set it. An early Exit Sub returns before the cursor, progress bar and label
             ' are reset at the end.
@@ -275,7 +272,7 @@ Partial Public Class DialogTeenAstro
             AskValue(":GX90#", ":GXR0#", TextBoxGuidingSpeed.Text)
             AskValue(":GXE2#", ":GXR1#", TextBoxSpeedMin.Text)
             ProgressBarLoad.Value = nProz
-            nProz += nPropzStep
+            nProz += nProzStep
             AskValue(":GXE2#", ":GXRA#", TextBoxAcceleration.Text)
 
             If _Version = 2 Then
@@ -298,7 +295,7 @@ Partial Public Class DialogTeenAstro
                 ComboBoxEnableEncoders.SelectedIndex = _nEnableEncoders
             End If
             '   Get Mount
-            ProgressUpdate(nProz, nPropzStep)
+            ProgressUpdate(nProz, nProzStep)
             If _bQuit Then Exit Sub
             DebugWrite("*** Get Mount:")
             TabControl_Pages.SelectedTab = TabMotors
@@ -315,7 +312,7 @@ Partial Public Class DialogTeenAstro
                 ComboBoxMountID.SelectedIndex = _nMountID
             End If
             '   Get Motors
-            ProgressUpdate(nProz, nPropzStep)
+            ProgressUpdate(nProz, nProzStep)
             If _bQuit Then Exit Sub
             DebugWrite("*** Get Motors:")
             Dim nFak As Double = 1.0
@@ -329,7 +326,7 @@ Partial Public Class DialogTeenAstro
             AskValue(":%GR#", ":GXMGR#", TextBoxRAGear.Text, nFak)
             AskValue(":%GD#", ":GXMGD#", TextBoxDEGear.Text, nFak)
 
-            ProgressUpdate(nProz, nPropzStep)
+            ProgressUpdate(nProz, nProzStep)
             If _bQuit Then Exit Sub
             AskValue(":%SR#", ":GXMSR#", TextBoxRAStepsRot.Text)
             AskValue(":%SD#", ":GXMSD#", TextBoxDEStepsRot.Text)
@@ -337,7 +334,7 @@ Partial Public Class DialogTeenAstro
             ' The micro-step list starts at _nMinMicro, so the index is the value minus
             ' _nMinMicro.
             ComboBoxRAMicroSteps.SelectedIndex = _nRAMicroSteps - _nMinMicro
-            ProgressUpdate(nProz, nPropzStep)
+            ProgressUpdate(nProz, nProzStep)
             If _bQuit Then Exit Sub
             AskValue(":%MD#", ":GXMMD#", _nDEMicroSteps)
             ComboBoxDEMicroSteps.SelectedIndex = _nDEMicroSteps - _nMinMicro
@@ -352,7 +349,7 @@ Partial Public Class DialogTeenAstro
             If _Version = 2 Then nFak = 1.0
             AskValue(":%cR#", ":GXMcR#", TextBoxRALowCurrent.Text, nFak)
             AskValue(":%cD#", ":GXMcD#", TextBoxDELowCurrent.Text, nFak)
-            ProgressUpdate(nProz, nPropzStep)
+            ProgressUpdate(nProz, nProzStep)
             If _bQuit Then Exit Sub
             AskValue(":%CR#", ":GXMCR#", TextBoxRAHighCurrent.Text, nFak)
             AskValue(":%CD#", ":GXMCD#", TextBoxDEHighCurrent.Text, nFak)
@@ -362,7 +359,7 @@ Partial Public Class DialogTeenAstro
                 TextBoxSettleTime.Text = "0"
                 _nSettleTime = 0
             End If
-            ProgressUpdate(nProz, nPropzStep)
+            ProgressUpdate(nProz, nProzStep)
             If _bQuit Then Exit Sub
             '   Get Encoder
             If _nEnableEncoders And GetTeenAstroVersionDouble() >= 1.52 Then
@@ -383,22 +380,22 @@ Partial Public Class DialogTeenAstro
                 LabelNoEncoder.Visible = True
             End If
             '   Get Limits
-            ProgressUpdate(nProz, nPropzStep)
+            ProgressUpdate(nProz, nProzStep)
             If _bQuit Then Exit Sub
             DebugWrite("*** Get Limits:")
             TabControl_Pages.SelectedTab = TabLimits
             Refresh()
             AskValue(":Gh#", ":GXLH#", TextBoxLimitHorizon.Text)
             AskValue(":Go#", ":GXLO#", TextBoxLimitOverhead.Text)
-            ProgressUpdate(nProz, nPropzStep)
+            ProgressUpdate(nProz, nProzStep)
             If _bQuit Then Exit Sub
             ' Past-meridian limits are reported in quarter units, so the factor is 0.25.
             AskValue(":GXE9#", ":GXLE#", TextBoxPastMeridianEast.Text, 0.25)
             AskValue(":GXEA#", ":GXLW#", TextBoxPastMeridianWest.Text, 0.25)
-            ProgressUpdate(nProz, nPropzStep)
+            ProgressUpdate(nProz, nProzStep)
             If _bQuit Then Exit Sub
             AskValue(":Go#", ":GXLU#", TextBoxLimitUnderPol.Text, 0.1)
-            ProgressUpdate(nProz, nPropzStep)
+            ProgressUpdate(nProz, nProzStep)
             If _bQuit Then Exit Sub
             If (GetTeenAstroVersionDouble() >= 1.418) Then
                 'Stand Alone Mirror was inversed before V1.4.17, now correct
@@ -422,12 +419,12 @@ Partial Public Class DialogTeenAstro
                 ' Only sites 0 to 2 are loaded here, although GetAllDataSite also accepts index 3.
                 For nLoop As Short = 0 To 2
                     GetAllDataSite(nLoop)
-                    ProgressUpdate(nProz, nPropzStep)
+                    ProgressUpdate(nProz, nProzStep)
                     If _bQuit Then Exit Sub
                 Next
                 FuncWriteData(":W" + _nSiteActive.ToString + "#", False)
                 UpdateSitePage()
-                ProgressUpdate(nProz, nPropzStep)
+                ProgressUpdate(nProz, nProzStep)
                 If _bQuit Then Exit Sub
             End If
         End If

@@ -63,7 +63,7 @@ Partial Public Class DialogTeenAstro
     End Function
 
     Public Sub UpdateSitePage()
-        For Idx As Short = 0 To 3
+        For Idx As Short = 0 To MAX_STATIONS
             Dim oBox() As Control = SiteBoxes(Idx)
             With _Sites(Idx)
                 oBox(0).Text = .sName
@@ -90,7 +90,7 @@ Partial Public Class DialogTeenAstro
             FuncWriteCOM = CShort(sOut.Length)
         Catch ex As Exception
             DebugWrite("FuncWriteCOM: Exception " + ex.Message)
-            FuncWriteCOM = CShort(-1)
+            FuncWriteCOM = -1
         End Try
     End Function
 

@@ -62,7 +62,7 @@ Public Module Globals
         ArgCount = 0
         For Each sArg As String In My.Application.CommandLineArgs
             If ArgCount >= max Then Exit For
-            ArgCount = CShort(ArgCount + 1)
+            ArgCount = ArgCount + 1
             commands(ArgCount) = sArg
         Next
     End Sub
